@@ -8,7 +8,7 @@ Public Class RebuildCache
 
     ''' <summary>
     ''' An explorer process must be running when the form is created; with none, the (0) index
-    ''' throws. The process is looked up only once, here.
+    ''' throws. Once the process found here has ended, it is looked up again before the next kill.
     ''' </summary>
     Public p As Diagnostics.Process = Diagnostics.Process.GetProcessesByName("explorer")(0)
 
@@ -28,6 +28,7 @@ Public Class RebuildCache
             ' Runs only after the copy succeeded, so a failed backup leaves the cache in place.
             My.Computer.FileSystem.DeleteFile(AppDataDir)   'Delete Cache
 
+            If p.HasExited Then p = Diagnostics.Process.GetProcessesByName("explorer")(0) 'Explorer restarted after the last kill.
             p.Kill() 'Kill explorer.exe to get the rebuild work.
 
             cmdRestore.Enabled = False 'Disabling restore cache because it is not needed.
@@ -45,6 +46,7 @@ Public Class RebuildCache
                     My.Computer.FileSystem.DeleteFile(AppDataDir) 'Delete cache
                     My.Computer.FileSystem.CopyFile(AppDatabak, AppDataDir) 'Restore IconCache.db
                     My.Computer.FileSystem.DeleteFile(AppDatabak) 'Delete backup
+                    If p.HasExited Then p = Diagnostics.Process.GetProcessesByName("explorer")(0) 'Explorer restarted after the last kill.
                     p.Kill() 'Kill explorer.exe to get the rebuild work.
                     ProgressBar1.Enabled = True 'Enable progressbar.
                     Timer1.Enabled = True 'Start Timer to set progressbar.
@@ -55,6 +57,7 @@ Public Class RebuildCache
                     ' Any failure here shows its message and skips the rest, so the backup stays.
                     My.Computer.FileSystem.CopyFile(AppDatabak, AppDataDir) 'If IconCache.db is not rebuild restore backup.
                     My.Computer.FileSystem.DeleteFile(AppDatabak) 'Delete backup
+                    If p.HasExited Then p = Diagnostics.Process.GetProcessesByName("explorer")(0) 'Explorer restarted after the last kill.
                     p.Kill() 'Kill explorer.exe to get the rebuild work.
                     ProgressBar1.Enabled = True 'Enable progressbar.
                     Timer1.Enabled = True 'Start Timer to set progressbar.

@@ -71,6 +71,12 @@ Public Class RebuildCacheTests
         Assert.False(File.Exists(form.AppDataDir))
         Assert.True(shell.WaitForExit(5000))
         Assert.False(form.cmdRestore.Enabled)
+        ' Explorer restarts once it is ended: a second rebuild ends the new one.
+        Using restarted As New RebuildCacheTests()
+            File.WriteAllText(form.AppDataDir, "new cache")
+            form.cmdRebuild.PerformClick()
+            Assert.True(restarted.shell.WaitForExit(5000))
+        End Using
     End Sub
 
     <Fact>
