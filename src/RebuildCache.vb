@@ -85,9 +85,8 @@ Public Class RebuildCache
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         ProgressBar1.Value += 1
-        ' Matches Maximum = 70 in the designer; resetting here keeps Value from passing Maximum,
-        ' which would throw.
-        If ProgressBar1.Value >= 70 Then
+        ' Resetting here keeps Value from passing Maximum, which would throw.
+        If ProgressBar1.Value >= ProgressBar1.Maximum Then
             ProgressBar1.Value = 0
             ProgressBar1.Enabled = False
             Timer1.Enabled = False
